@@ -158,7 +158,7 @@ Public Class micetravelers
 
     Private Sub Check_Settings()
         Dim myReg As RegistryKey
-        myReg = Registry.CurrentUser.OpenSubKey("Software\\MiceTravelers\\")
+        myReg = Registry.CurrentUser.OpenSubKey("Software\MiceTravelers")
         If myReg Is Nothing Then 'If registry settings have not been set:
             If MsgBox("Do you have an account @ www.mousemiles.example?", MsgBoxStyle.YesNo, "Help - www.mousemiles.example") = MsgBoxResult.Yes Then
                 mnuStartWithWidows.Checked = True
@@ -211,7 +211,7 @@ Public Class micetravelers
     Public Sub Save_Reg_Settings()
 
         Dim myReg As RegistryKey
-        myReg = Registry.CurrentUser.CreateSubKey("Software\\MiceTravelers", RegistryKeyPermissionCheck.ReadWriteSubTree)
+        myReg = Registry.CurrentUser.CreateSubKey("Software\MiceTravelers", RegistryKeyPermissionCheck.ReadWriteSubTree)
         myReg.SetValue("Username", myUsername)
         myReg.SetValue("Password", myPassword)
         myReg.SetValue("Mouse", myMouseName)
@@ -397,7 +397,7 @@ Public Class micetravelers
     Private Sub mnuResetLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResetLogin.Click
         If MsgBox("Are you sure you want to remove your settings?", MsgBoxStyle.YesNo, "Reset Settings") = MsgBoxResult.Yes Then
             Dim myReg As RegistryKey
-            myReg = Registry.CurrentUser.OpenSubKey("Software\\MiceTravelers\\")
+            myReg = Registry.CurrentUser.OpenSubKey("Software\MiceTravelers")
             If myReg Is Nothing Then
                 Check_Settings()
             Else
@@ -439,8 +439,8 @@ Public Class micetravelers
     Private Sub mnuStartWithWidows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStartWithWidows.Click
         Dim myReg As RegistryKey
         Dim myWin As RegistryKey
-        myReg = Registry.CurrentUser.CreateSubKey("Software\\MiceTravelers", RegistryKeyPermissionCheck.ReadWriteSubTree)
-        myWin = Registry.CurrentUser.CreateSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Run", RegistryKeyPermissionCheck.ReadWriteSubTree)
+        myReg = Registry.CurrentUser.CreateSubKey("Software\MiceTravelers", RegistryKeyPermissionCheck.ReadWriteSubTree)
+        myWin = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree)
         myReg.SetValue("StartWithWindows", mnuStartWithWidows.Checked)
         If mnuStartWithWidows.Checked Then
             myWin.SetValue("MiceTravelers", Application.ExecutablePath)
@@ -549,6 +549,7 @@ Public Class micetravelers
 
     Private Sub ListUsers(ByVal users() As String)
         For i As Integer = 1 To users.Length - 1
+            txtChat.Invoke(New UpdateTextCallback(AddressOf DisplayText), New Object() {users(i) & vbCrLf})
         Next
     End Sub
 
