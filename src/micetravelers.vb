@@ -4,6 +4,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.IO
 Imports System.Text
+Imports System.Security.Cryptography
 
 Public Class micetravelers
 
@@ -48,7 +49,7 @@ Public Class micetravelers
 
         Dim webC As WebClient = New WebClient()
         Dim webAddress As String
-        webAddress = "http://www.mousemiles.example/Script_Remote_Send_Data.php"
+        webAddress = "https://www.mousemiles.example/Script_Remote_Send_Data.php"
         Dim mySQL As String = ""
         Dim myResponse As String = ""
 
@@ -90,6 +91,7 @@ Public Class micetravelers
                 If myResponse.Substring(0, 7) = "[miles]" Then
                     myTotalMiles = myResponse.Substring(7, InStr(myResponse, "[/miles]") - 8)
                     txtTotalMiles.Text = myTotalMiles
+                    Reset_Distance()
                 Else
                     MsgBox("Error: " & Encoding.ASCII.GetString(result))
                 End If
@@ -126,7 +128,6 @@ Public Class micetravelers
                 If L < R Then
                     lblMessage.Text = "Last Saved: " & myResponse.Substring(L, R - L)
                 End If
-                Reset_Distance()
             End If
         Catch
             lblMessage.Text = "Error, Missed Last Save! Travels are continued."
@@ -141,7 +142,9 @@ Public Class micetravelers
         micetravelerads.Navigate("http://www.mousemiles.example/Script_Remote_Ads.php")
         lblVer.Text = FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion
         Check_For_Updates()
+        If IsDisposed Then Return
         Check_Settings()
+        If IsDisposed Then Return
         Start_Traveling()
         btnMin.PerformClick()
         If txtMiles.Text.Length > 0 And myPassword.Length > 0 And myUsername.Length > 0 Then
@@ -192,6 +195,10 @@ Public Class micetravelers
             Else
                 myUsername = myReg.GetValue("Username")
                 myPassword = myReg.GetValue("Password")
+                Try 'A password saved before it was kept encrypted stays as it is.
+                    myPassword = Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(myPassword), Nothing, DataProtectionScope.CurrentUser))
+                Catch
+                End Try
                 myMouseName = myReg.GetValue("Mouse")
                 mnuStartWithWidows.Checked = myReg.GetValue("StartWithWindows")
                 myReg.Close()
@@ -213,7 +220,7 @@ Public Class micetravelers
         Dim myReg As RegistryKey
         myReg = Registry.CurrentUser.CreateSubKey("Software\MiceTravelers", RegistryKeyPermissionCheck.ReadWriteSubTree)
         myReg.SetValue("Username", myUsername)
-        myReg.SetValue("Password", myPassword)
+        myReg.SetValue("Password", Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(myPassword), Nothing, DataProtectionScope.CurrentUser)))
         myReg.SetValue("Mouse", myMouseName)
         myReg.SetValue("StartWithWindows", mnuStartWithWidows.Checked)
         myReg.Close()
@@ -401,6 +408,7 @@ Public Class micetravelers
             If myReg Is Nothing Then
                 Check_Settings()
             Else
+                myReg.Close()
                 Dim mWithW As RegistryKey = Registry.CurrentUser.OpenSubKey("Software", True)
                 mWithW.DeleteSubKey("MiceTravelers")
                 Check_Settings()
@@ -475,7 +483,7 @@ Public Class micetravelers
                 mnuConnect.Text = "Disconnect"
             Catch ex As Exception
                 MsgBox("Sever is not active. Please try again later.", MsgBoxStyle.Exclamation, Me.Text)
-                Me.Dispose()
+                If tcpClient IsNot Nothing Then tcpClient.Close()
                 txtChat.Visible = False
                 txtSay.Visible = False
                 btnSay.Visible = False
@@ -500,7 +508,7 @@ Public Class micetravelers
                 Return
             End If
             Dim message As String = _
-            System.Text.Encoding.ASCII.GetString(readBuffer, 0, readBytes - 2)
+            System.Text.Encoding.ASCII.GetString(readBuffer, 0, readBytes).TrimEnd(Chr(13), Chr(10))
             ProcessCommands(message)
             tcpClient.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, _
             New AsyncCallback(AddressOf DoRead), Nothing)

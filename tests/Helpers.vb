@@ -2,10 +2,11 @@
 Imports System.Collections.Specialized
 Imports System.Net
 Imports System.Runtime.ExceptionServices
+Imports System.Security.Cryptography
 
 Public Module Helpers
 
-    Public Const SITE As String = "http://www.mousemiles.example/"
+    Public Const SITE As String = "https://www.mousemiles.example/"
 
     'Application.Exit ends only the message loops of the thread that calls it.
     Public Sub Run(ByVal test As Action)
@@ -52,4 +53,27 @@ Public Module Helpers
     Public Function Reg_Value(ByVal name As String) As Object
         Return Registry.CurrentUser.OpenSubKey("Software\MiceTravelers").GetValue(name)
     End Function
+
+    'The saved password, decrypted for the current user.
+    Public Function Reg_Password() As String
+        Return Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(Reg_Value("Password")), Nothing, DataProtectionScope.CurrentUser))
+    End Function
 End Module
+
+'Stands between the program and the site's Send_Data page: a request over plain HTTP fails, and
+'while Error_Page is set the site's ads page answers in its place.
+Public Class Send_Data_Page
+    Implements IWebRequestCreate
+
+    Public Shared Error_Page As Boolean
+
+    Public Shared Sub Watch()
+        WebRequest.RegisterPrefix("http://www.mousemiles.example/Script_Remote_Send_Data.php", New Send_Data_Page)
+        WebRequest.RegisterPrefix(SITE & "Script_Remote_Send_Data.php", New Send_Data_Page)
+    End Sub
+
+    Public Function Create(ByVal uri As Uri) As WebRequest Implements IWebRequestCreate.Create
+        If uri.Scheme = "http" Then Throw New WebException("Sent over plain HTTP")
+        Return WebRequest.CreateDefault(New Uri(If(Error_Page, SITE & "Script_Remote_Ads.php", uri.AbsoluteUri)))
+    End Function
+End Class

@@ -34,7 +34,11 @@ Public Class MainFormTests
                     Assert.Equal({"Help - www.mousemiles.example", "Mice Travelers Setup - Step 1 of 2", "Mice Travelers Setup - Step 2 of 2"}, myDialogs.Captions)
                 End Using
                 Assert.Equal(myUser, Reg_Value("Username"))
-                Assert.Equal("pw", Reg_Value("Password"))
+                Assert.Equal("pw", Reg_Password())
+                Using myDialogs As New Dialogs(), myForm As New MiceTravelers.micetravelers
+                    myForm.Show()
+                    Assert.Equal("pw", myForm.myPassword)
+                End Using
 
                 'A key with three values or fewer asks again.
                 Registry.CurrentUser.OpenSubKey("Software\MiceTravelers", True).DeleteValue("Mouse")
@@ -48,6 +52,13 @@ Public Class MainFormTests
                     myForm.Show()
                 End Using
                 Assert.True(MiceTravelers.My.MyProject.Forms.frmCreate_Account.Visible)
+
+                'No username and no visit: the program closes.
+                Registry.CurrentUser.DeleteSubKeyTree("Software\MiceTravelers", False)
+                Using myDialogs As New Dialogs("Yes", "", "No"), myForm As New MiceTravelers.micetravelers
+                    myForm.Show()
+                    Assert.True(myForm.IsDisposed)
+                End Using
             End Sub)
     End Sub
 
@@ -97,7 +108,7 @@ Public Class MainFormTests
                     Assert.Equal(4, myDialogs.Captions.Count)
                 End Using
                 Assert.Equal("new", Reg_Value("Username"))
-                Assert.Equal("pw2", Reg_Value("Password"))
+                Assert.Equal("pw2", Reg_Password())
             End Sub)
     End Sub
 

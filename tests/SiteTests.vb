@@ -28,7 +28,7 @@ Public Class SiteTests
                     End If
                 Next
                 Assert.Equal(myUser, Reg_Value("Username"))
-                Assert.Equal("pw", Reg_Value("Password"))
+                Assert.Equal("pw", Reg_Password())
                 Assert.Equal("Squeak", Reg_Value("Mouse"))
             End Sub)
     End Sub
@@ -36,6 +36,7 @@ Public Class SiteTests
     <Fact>
     Public Sub Save_steps_adds_to_the_total_and_a_wrong_login_offers_a_reset()
         Run(Sub()
+                Send_Data_Page.Watch()
                 Dim myForm As New MiceTravelers.micetravelers With {.myUsername = New_Account("Rex"), .myPassword = "pw"}
                 For Each myPixels As String In {"6336000", "3168000"}
                     myForm.txtPixels.Text = myPixels
@@ -51,6 +52,16 @@ Public Class SiteTests
                 Using myDialogs As New Dialogs("OK", "No")
                     myForm.mnuSaveSteps.PerformClick()
                     Assert.Equal({"Mice Traveler Error", "Reset Settings"}, myDialogs.Captions)
+                End Using
+                Assert.Equal("1", myForm.txtMiles.Text)
+
+                'An error page for a reply: the miles are kept for the next save.
+                myForm.myPassword = "pw"
+                Send_Data_Page.Error_Page = True
+                Using myDialogs As New Dialogs()
+                    myForm.mnuSaveSteps.PerformClick()
+                    Send_Data_Page.Error_Page = False
+                    Assert.Single(myDialogs.Captions)
                 End Using
                 Assert.Equal("1", myForm.txtMiles.Text)
             End Sub)
@@ -118,9 +129,23 @@ Public Class SiteTests
                 Dim myNewer As Byte() = File.ReadAllBytes(myProgram).Concat({CByte(0)}).ToArray()
                 File.WriteAllBytes(Path.Combine(myFolder, "MiceTravelers.exe"), myNewer)
                 File.WriteAllText(Path.Combine(myFolder, "version.txt"), "99.0.0.0")
-                myCheck.Invoke(myForm, Nothing)
-                Process.Start("pkill", "-f " & myProgram).WaitForExit()
+                'The program stops at the update: it reads no login and asks nothing.
+                Set_Login("old", "pw")
+                Try
+                    Using myDialogs As New Dialogs()
+                        myForm.Show()
+                        Assert.Empty(myDialogs.Captions)
+                    End Using
+                Finally
+                    'Ends the started program, once it runs under its own name.
+                    Dialogs.WaitFor(Function()
+                                        Dim myKill As Process = Process.Start("pkill", "-f " & myProgram)
+                                        myKill.WaitForExit()
+                                        Return myKill.ExitCode = 0
+                                    End Function)
+                End Try
                 Assert.True(myForm.IsDisposed)
+                Assert.Equal("", myForm.myUsername)
                 Assert.Equal(myNewer, File.ReadAllBytes(myProgram))
             End Sub)
     End Sub
