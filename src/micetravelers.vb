@@ -302,19 +302,19 @@ Public Class micetravelers
         End If
     End Sub
 
-    Private Sub txtPixels_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPixels.TextChanged
+    Private Sub txtPixels_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPixels.TextChanged
         If txtPixels.Text > 0 Then
             txtInches.Text = Format(CDec(txtPixels.Text) * 0.01, "#,###.#####")
         End If
     End Sub
 
-    Private Sub txtInches_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInches.TextChanged
+    Private Sub txtInches_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInches.TextChanged
         If txtInches.Text > 0 Then
             txtFeet.Text = Format(CDec(txtInches.Text) / 12, "#,###.#####")
         End If
     End Sub
 
-    Private Sub txtFeet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFeet.TextChanged
+    Private Sub txtFeet_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFeet.TextChanged
         If txtFeet.Text > 0 Then
             txtYards.Text = Format(CDec(txtFeet.Text) / 3, "#,###.#####")
             txtFurlongs.Text = Format(CDec(txtFeet.Text) / 660, "#,###.#####")
@@ -331,7 +331,7 @@ Public Class micetravelers
         txtMiles.Text = 0
     End Sub
 
-    Private Sub NotifyIcon1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sysTray.Click
+    Private Sub sysTray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sysTray.Click
         Me.WindowState = FormWindowState.Normal
         Me.ShowInTaskbar = True
         sysTray.Visible = False
