@@ -79,17 +79,11 @@ Public Class frmCreate_Account
         'user agent
         Dim user_agent As String
 
-        'cookie string
-        Dim user_cookie As String
-
         'make webclient
         Dim webClient As System.Net.WebClient = New System.Net.WebClient
 
         '########################################
         url_web = "https://www.game-site.example/Script_Remote_Create_Account.php"
-
-        'cookie string
-        user_cookie = ""
 
         user_agent = "Mice Travelers (1.0.4.8 - APP_ID_PLACEHOLDER)"
 
@@ -123,7 +117,7 @@ Public Class frmCreate_Account
             response = webClient.UploadValues(url_web, "POST", data)
 
             'Response
-            response_data = System.Text.Encoding.ASCII.GetString(response).ToString()
+            response_data = System.Text.Encoding.ASCII.GetString(response)
 
             ' Only this exact reply text counts as success; any other text, even with extra
             ' whitespace, is shown as an error.

@@ -41,16 +41,11 @@ Public Class micetravelers
 
         lblMessage.Text = "Connecting to mousemiles.example"
 
-        Dim myNow As String
-        Dim myTomarrow As String
         Dim myQueryString As System.Collections.Specialized.NameValueCollection = New System.Collections.Specialized.NameValueCollection
-        myNow = Format(DateAdd(DateInterval.Day, -1, Now), "MM/dd/yyyy") & " 00:00:00"
-        myTomarrow = Format(DateAdd(DateInterval.Day, -1, Now), "MM/dd/yyyy") & " 23:59:59"
 
         Dim webC As WebClient = New WebClient()
         Dim webAddress As String
         webAddress = "https://www.mousemiles.example/Script_Remote_Send_Data.php"
-        Dim mySQL As String = ""
         Dim myResponse As String = ""
 
         webC.Headers.Add("Cookie", myCookie)
@@ -83,7 +78,7 @@ Public Class micetravelers
 
         Try
             Dim result() As Byte = webC.UploadValues(webAddress, "POST", myQueryString)
-            myResponse = Encoding.ASCII.GetString(result).ToString
+            myResponse = Encoding.ASCII.GetString(result)
             If myResponse = "Invalid Login..." Then
                 MsgBox("Invalid Login..." & Chr(13) & "Please reset your settings.", , "Mice Traveler Error")
                 mnuResetLogin.PerformClick()
@@ -363,9 +358,8 @@ Public Class micetravelers
     End Sub
 
     Private Sub TitleBar_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleBar.MouseDown
-        Dim Result As Long
-        Result = ReleaseCapture()
-        Result = SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+        ReleaseCapture()
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -384,21 +378,18 @@ Public Class micetravelers
     End Sub
 
     Private Sub picIcon_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picIcon.MouseDown
-        Dim Result As Long
-        Result = ReleaseCapture()
-        Result = SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+        ReleaseCapture()
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     Private Sub lblTitle_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseDown
-        Dim Result As Long
-        Result = ReleaseCapture()
-        Result = SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+        ReleaseCapture()
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     Private Sub lblWWW_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWWW.MouseDown
-        Dim Result As Long
-        Result = ReleaseCapture()
-        Result = SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+        ReleaseCapture()
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     Private Sub mnuResetLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResetLogin.Click
@@ -517,7 +508,7 @@ Public Class micetravelers
         End Try
     End Sub
 
-    Public Delegate Sub UpdateTextCallback(ByVal [message] As String)
+    Public Delegate Sub UpdateTextCallback(ByVal message As String)
 
     Public Sub AttemptLogin()
         SendData("CONNECT" + "|" + myUsername)
@@ -547,7 +538,7 @@ Public Class micetravelers
     End Sub
 
     Private Sub DisplayText(ByVal myTxt As String)
-        txtChat.AppendText(myTxt.ToString)
+        txtChat.AppendText(myTxt)
     End Sub
 
     Private Sub MarkAsDisconnected()
