@@ -80,7 +80,7 @@ Public Class micetravelers
             Dim result() As Byte = webC.UploadValues(webAddress, "POST", myQueryString)
             myResponse = Encoding.ASCII.GetString(result)
             If myResponse = "Invalid Login..." Then
-                MsgBox("Invalid Login..." & Chr(13) & "Please reset your settings.", , "Mice Traveler Error")
+                MsgBox("Invalid Login..." & vbCr & "Please reset your settings.", , "Mice Traveler Error")
                 mnuResetLogin.PerformClick()
             Else
                 If myResponse.Substring(0, 7) = "[miles]" Then
@@ -146,7 +146,7 @@ Public Class micetravelers
             Send_Info(myUsername, myPassword, txtMiles.Text)
         Else
             If myPassword.Length <= 0 And myUsername.Length <= 0 Then
-                MsgBox("Error: No Login Information:" & Chr(13) & "Click Options > Reset Login > then update login info.", , "")
+                MsgBox("Error: No Login Information:" & vbCr & "Click Options > Reset Login > then update login info.", , "")
             End If
         End If
         If myAllow_Chat = "Y" Then
@@ -424,7 +424,7 @@ Public Class micetravelers
             End If
         Else
             If myPassword.Length <= 0 And myUsername.Length <= 0 Then
-                MsgBox("Error: No Login Information:" & Chr(13) & "Click Options > Reset Login > then update login info.", , "")
+                MsgBox("Error: No Login Information:" & vbCr & "Click Options > Reset Login > then update login info.", , "")
             End If
         End If
     End Sub
@@ -499,7 +499,7 @@ Public Class micetravelers
                 Return
             End If
             Dim message As String = _
-            System.Text.Encoding.ASCII.GetString(readBuffer, 0, readBytes).TrimEnd(Chr(13), Chr(10))
+            System.Text.Encoding.ASCII.GetString(readBuffer, 0, readBytes).TrimEnd(ControlChars.Cr, ControlChars.Lf)
             ProcessCommands(message)
             tcpClient.GetStream().BeginRead(readBuffer, 0, READ_BUFFER_SIZE, _
             New AsyncCallback(AddressOf DoRead), Nothing)
