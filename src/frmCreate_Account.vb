@@ -1,9 +1,5 @@
 Imports System.Collections.Specialized
 Imports System.Net
-Imports System.Net.Sockets
-Imports System.Net.IPAddress
-Imports System.Net.Mail
-Imports System.Text
 
 
 ''' <summary>
