@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Reflection
 
-'J1, J2, J4, J5, J7, J8, J9, J10: the main form on its own, and the set-up it asks for.
+'The main form on its own, and the set-up it asks for.
 Public Class MainFormTests
 
     <Fact>

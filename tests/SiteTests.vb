@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-'J3, J6, J11, J12, J13: the program against the site, chat and update stand-ins.
+'The program against the site, chat and update stand-ins.
 Public Class SiteTests
 
     <Fact>
